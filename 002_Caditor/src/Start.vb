@@ -1,0 +1,62 @@
+Module Start
+    <STAThread()> _
+    Private Function Main(ByVal args() As String) As Integer
+
+        ' if there are no args then we just open as normal
+        ' otherwise if someone has clicked on a filetype extension to open
+        ' the extension is 'cad1'
+
+        Application.EnableVisualStyles()
+        ' Must run before any window is created in this process.
+        Application.SetCompatibleTextRenderingDefault(False)
+
+
+        If args.Length = 0 Then
+
+            ' go to splash screen
+            Dim md As IniFile
+            md = New IniFile(Application.StartupPath + "\cad.ini")
+            ' A missing or empty setting counts as yes, so the splash shows by default.
+            If md.IniRead("startup", "splash") = "yes" OrElse md.IniRead("startup", "splash") = "" Then
+                ' Run blocks until the splash closes, then the main window starts.
+                Application.Run(New Splash)
+
+            End If
+
+
+            Application.Run(New Main)
+
+
+        ElseIf args(0) = "f" Then
+
+            Try
+                ' let's add them as a user
+                Dim d As PostForm = New PostForm("http://www.cadhost.example/cad/inst.php")
+                d.UserAgent = "Caditor"
+                d.Type = PostForm.PostTypeEnum.Post
+                d.PostItems.Add("v", System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.Major.ToString + "." + System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.Minor.ToString + "." + System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.Build.ToString)
+
+                d.Post()
+
+            Catch
+                ' Any failure while posting exits with code 1.
+                Return 1
+            End Try
+
+
+        Else
+
+            ' run main opening the thing
+            Dim main0 As Main = New Main
+            ' Any other first argument is taken as the file path to open.
+            Dim th As String = Convert.ToString(args(0))
+            main0.Selected = th
+
+            Application.Run(main0)
+
+        End If
+
+        ' Return 0 to signal a successful execution.
+        Return 0
+    End Function
+End Module
