@@ -11,8 +11,6 @@ Imports Dena
 
 Partial Public Class Main : Inherits Snow : Implements IPluginHost
 
-    Private dena As Boolean
-
     ''' <summary>
     ''' After an FTP download cur is cleared, so the tab has no local path. The tab name is the
     ''' remote file name plus " (FTP)", e.g. "pub/readme.txt" gives "readme.txt (FTP)".
@@ -158,7 +156,7 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
 
     Private Sub ShowSettings(ByVal sender As Object, ByVal e As EventArgs)
         Dim settingsForm As New Settings()
-        If Not dena Then
+        If Not useDena Then
             settingsForm.EnableNCPaint = False
         End If
         ' Settings are reloaded only when the dialog closes with OK.

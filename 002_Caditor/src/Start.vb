@@ -1,6 +1,6 @@
 Module Start
     <STAThread()> _
-    Private Function Main(ByVal args() As String) As Integer
+    Public Function Main(ByVal args() As String) As Integer
 
         ' if there are no args then we just open as normal
         ' otherwise if someone has clicked on a filetype extension to open

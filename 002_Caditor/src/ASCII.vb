@@ -1,0 +1,5 @@
+' SKELETON: issue 8.
+Public Class ASCII
+    Inherits Dena.Snow
+    Public ASCIIcode As New TextBox
+End Class
