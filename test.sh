@@ -2,4 +2,4 @@
 # Builds every project and runs all tests under Mono.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build Caditor.sln -nologo -v q
+dotnet build Caditor.slnx -nologo -v q
