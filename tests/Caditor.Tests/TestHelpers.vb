@@ -1,0 +1,65 @@
+Imports System.Reflection
+
+''' <summary>
+''' Reaches Main's private handlers and fields, as its own wiring does, and answers the modal
+''' dialogs and message boxes that a job opens.
+''' </summary>
+Public Module TestHelpers
+    Private Const All As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+
+    ''' <summary>Calls the private method of that name that takes as many arguments.</summary>
+    Public Function CallPrivate(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        For Each m As MethodInfo In target.GetType().GetMethods(All)
+            If m.Name = name AndAlso m.GetParameters().Length = args.Length Then
+                Try
+                    Return m.Invoke(target, args)
+                Catch ex As TargetInvocationException
+                    Throw ex.InnerException
+                End Try
+            End If
+        Next
+        Throw New MissingMethodException(target.GetType().Name, name)
+    End Function
+
+    Public Function GetPrivate(ByVal target As Object, ByVal name As String) As Object
+        Dim f As FieldInfo = target.GetType().GetField(name, All)
+        If f IsNot Nothing Then Return f.GetValue(target)
+        Return target.GetType().GetProperty(name, All).GetValue(target, Nothing)
+    End Function
+
+    Public Sub SetPrivate(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, All).SetValue(target, value)
+    End Sub
+
+    Private ReadOnly answers As New Queue(Of DialogResult)
+    Private closer As Timer
+    ''' <summary>Every modal window that opened, by its title, in turn.</summary>
+    Public ReadOnly Seen As New List(Of String)
+
+    ''' <summary>
+    ''' Answers the next modal windows (message boxes included) in turn with these results; a
+    ''' window opened after they run out is answered with Cancel.
+    ''' </summary>
+    Public Sub AnswerDialogs(ParamArray results() As DialogResult)
+        answers.Clear()
+        Seen.Clear()
+        For Each r As DialogResult In results
+            answers.Enqueue(r)
+        Next
+        If closer Is Nothing Then
+            closer = New Timer With {.Interval = 150}
+            AddHandler closer.Tick, AddressOf CloseModal
+            closer.Start()
+        End If
+    End Sub
+
+    Private Sub CloseModal(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.Modal AndAlso f.Visible Then
+                Seen.Add(f.Text)
+                f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.Cancel)
+                Exit For
+            End If
+        Next
+    End Sub
+End Module
