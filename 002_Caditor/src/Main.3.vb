@@ -182,10 +182,10 @@ Partial Class Main
     ' Nothing entries. With no DLLs, this is a zero-length array.
     ipi = New Clugs.IPlugin(fn.Length - 1) {}
     For n As Integer = 0 To fn.Length - 1
-      ' Takes the text between the last backslash and the first ".dll", so "C:\App\Foo.dll" gives
-      ' "Foo". The plugin's assembly name must match its file name, because it is loaded by name
-      ' and not by path.
-      Dim name As String = fn(n).Substring(fn(n).LastIndexOf("\") + 1, fn(n).IndexOf(".dll") - (fn(n).LastIndexOf("\") + 1))
+      ' Takes the text between the last backslash (or slash, where Mono lists native paths) and the
+      ' first ".dll", so "C:\App\Foo.dll" gives "Foo". The plugin's assembly name must match its
+      ' file name, because it is loaded by name and not by path.
+      Dim name As String = fn(n).Substring(fn(n).LastIndexOfAny("\/".ToCharArray()) + 1, fn(n).IndexOf(".dll") - (fn(n).LastIndexOfAny("\/".ToCharArray()) + 1))
       Dim t As System.Type = Nothing
       Try
         Dim a As System.Reflection.Assembly = Nothing

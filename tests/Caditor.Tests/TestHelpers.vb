@@ -31,6 +31,24 @@ Public Module TestHelpers
         target.GetType().GetField(name, All).SetValue(target, value)
     End Sub
 
+    ''' <summary>
+    ''' Starts Main as Start does, on a fresh cad.ini and fav.ini beside the exe that keep the tips,
+    ''' the usage report and the update check quiet; each setting is "section", "key", "value".
+    ''' </summary>
+    Public Function OpenMain(ParamArray settings() As String) As Caditor.Main
+        Dim app As String = Application.StartupPath
+        File.WriteAllText(Path.Combine(app, "cad.ini"), "[global]" & vbCrLf & "lang=Default" & vbCrLf & "[startup]" & vbCrLf & "tips=no" & vbCrLf & "usage=no" & vbCrLf & "updater=no" & vbCrLf)
+        File.WriteAllText(Path.Combine(app, "fav.ini"), "[Fav]")
+        Dim ini As New Caditor.IniFile(Path.Combine(app, "cad.ini"))
+        For n As Integer = 0 To settings.Length - 3 Step 3
+            ini.IniWrite(settings(n), settings(n + 1), settings(n + 2))
+        Next
+        Dim m As New Caditor.Main()
+        m.Show()
+        Application.DoEvents()
+        Return m
+    End Function
+
     Private ReadOnly answers As New Queue(Of DialogResult)
     Private closer As Timer
     ''' <summary>Every modal window that opened, by its title, in turn.</summary>
