@@ -1,23 +1,83 @@
-// SKELETON: to be filled by the Dena work (issue 3).
+using System.Drawing;
+using System.Runtime.CompilerServices;
 using System.Windows.Forms;
+
+[assembly: InternalsVisibleTo("Dena.Tests")]
 
 namespace Dena
 {
-    public class Snow : Form
-    {
-        public string FormStyleName { get; set; }
-        public bool UseFormStyleManager { get; set; }
-        public bool EnableNCPaint { get; set; }
-    }
+	/// <summary>A form drawn in a style of the style file when UseFormStyleManager is on, and plain when it is off.
+	/// With EnableNCPaint the style also draws the frame and a title band. Mono cannot custom-paint the real
+	/// non-client frame, so they are painted inside the client area, in its padding.</summary>
+	[System.ComponentModel.DesignerCategory("form")]
+	public class Snow : Form
+	{
+		const int Frame = 4, Band = 22;
+		string styleName;
+		bool manager, ncPaint = true;
+		Style current;
+		Color plainBack, plainFore;
+		Padding plainPadding;
 
-    public static class Style
-    {
-        public static void Load(string path) { }
-        public static string[] GetStyleNames() { return new string[0]; }
-    }
+		public Snow()
+		{
+			SetStyle(ControlStyles.ResizeRedraw, true);
+		}
 
-    public class FormStyleEditor
-    {
-        public void ShowFormEditor(Form form) { }
-    }
+		public string FormStyleName {
+			get { return styleName; }
+			set { styleName = value; ApplyStyle(); }
+		}
+
+		public bool UseFormStyleManager {
+			get { return manager; }
+			set { manager = value; ApplyStyle(); }
+		}
+
+		public bool EnableNCPaint {
+			get { return ncPaint; }
+			set { ncPaint = value; ApplyStyle(); }
+		}
+
+		/// <summary>Takes on the colours of the named style, or gives the form its own colours back.
+		/// The painted frame and title band widen the window, as a real frame would, so the content keeps its size.</summary>
+		internal void ApplyStyle()
+		{
+			Style style = manager ? Style.Find(styleName) : null;
+			if (style == null && current == null)
+				return;
+			if (current == null) {
+				plainBack = BackColor;
+				plainFore = ForeColor;
+				plainPadding = Padding;
+			}
+			current = style;
+			BackColor = style != null ? style.Colors["BackColor"] : plainBack;
+			ForeColor = style != null ? style.Colors["ForeColor"] : plainFore;
+			Padding padding = style != null && ncPaint ? new Padding(Frame, Band, Frame, Frame) : plainPadding;
+			ClientSize += new Size(padding.Horizontal - Padding.Horizontal, padding.Vertical - Padding.Vertical);
+			Padding = padding;
+			Invalidate();
+		}
+
+		protected override void OnTextChanged(System.EventArgs e)
+		{
+			base.OnTextChanged(e);
+			Invalidate();
+		}
+
+		protected override void OnPaint(PaintEventArgs e)
+		{
+			base.OnPaint(e);
+			if (current == null || !ncPaint)
+				return;
+			using (Region frame = new Region(ClientRectangle))
+			using (SolidBrush brush = new SolidBrush(current.Colors["CaptionColor"])) {
+				frame.Exclude(new Rectangle(Frame, Band, ClientSize.Width - 2 * Frame, ClientSize.Height - Band - Frame));
+				e.Graphics.FillRegion(brush, frame);
+			}
+			TextRenderer.DrawText(e.Graphics, Text, Font, new Rectangle(Frame, 0, ClientSize.Width - 2 * Frame, Band),
+			                      current.Colors["CaptionTextColor"], TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis);
+		}
+	}
 }
