@@ -247,6 +247,8 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
         ' CheckFavs.
         Dim lines As Integer = CInt(CountLines(Box.Text, False))
         CurLine.Text = "Line " + line.ToString + "/" + lines.ToString()
+        ' Mono gives no SelectionFont for a selection of mixed fonts.
+        If Box.SelectionFont Is Nothing Then Exit Sub
         FontFace.Text = Box.SelectionFont.FontFamily.Name
         FontSize.Text = Box.SelectionFont.Size.ToString()
         BoldButton.Checked = Box.SelectionFont.Bold
