@@ -1744,6 +1744,7 @@ Partial Public Class Main
         'Main
         '
         Me.AllowDrop = True
+        Me.KeyPreview = True
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(690, 471)
         Me.Controls.Add(Me.FindPanel)

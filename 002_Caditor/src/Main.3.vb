@@ -22,7 +22,7 @@ Partial Class Main
 #Region "Line Endings"
   Dim cr As Boolean = True
   Dim lf As Boolean = True
-  Dim lend As String = ""
+  Dim lend As String = vbCrLf
 #End Region
   Dim sTxt As String = ""
   'Key Version
@@ -130,6 +130,8 @@ Partial Class Main
     Else
       lr = False
     End If
+    ' The gutter follows its setting from the start, as ViewDev and ViewRTF apply it later.
+    If rtf Then LNum.Visible = lr Else LNum.Visible = ld
 #End Region
 #Region "Global Controls"
     If i.IniRead("global", "dena") = "no" Then
@@ -276,7 +278,8 @@ Partial Class Main
   'Reads settings from cad.ini
   Private Sub ReadSett()
     ' On first run only the default INI files are written. The language, line-ending and style
-    ' settings below are not applied on this pass, so lend keeps its initial empty value.
+    ' settings below are not applied on this pass, so lend keeps its initial CRLF, the line ends
+    ' that the CR and LF items start checked for.
     If File.Exists(app & "\cad.ini") Then 'Checking for INI
       Dim l As String = i.IniRead("global", "lang")
 #Region "Editor"
@@ -444,7 +447,7 @@ Partial Class Main
 #End Region
       'Set line endings
       If i.IniRead("line", "cr") <> "no" Then LineCR.Checked = True : lend = Chr(13) : cr = True _
-      Else LineCR.Checked = False : cr = False
+      Else LineCR.Checked = False : lend = "" : cr = False
       If i.IniRead("line", "lf") <> "no" Then LineLF.Checked = True : lend = lend & Chr(10) : lf = True _
       Else LineLF.Checked = False : lf = False
       'Set Dena
@@ -525,8 +528,8 @@ Partial Class Main
       '----Write fav.ini---------------
       Dim mn As New FileStream(app & "\fav.ini", FileMode.Create, FileAccess.Write)
       Dim m As New StreamWriter(mn)
-      m.WriteLine("[Fav]")
-      m.WriteLine()
+      ' Only the header, as ClearFavs leaves it: CheckFavs counts its line feeds as entries.
+      m.Write("[Fav]")
       m.Close()
       mn.Close()
     End If
