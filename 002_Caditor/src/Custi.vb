@@ -49,6 +49,13 @@ Namespace Global.Custi
             If TypeOf e.Item Is ToolStripDropDownItem Then CType(e.Item, ToolStripDropDownItem).DropDown.Renderer = Renderer
             MyBase.OnItemAdded(e)
         End Sub
+        ' Mono lays a hosted text box (the find box) out at a preferred width of 0: hold the width it was given.
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            For Each host As ToolStripControlHost In Items.OfType(Of ToolStripControlHost)()
+                If host.Control.MinimumSize.Width = 0 AndAlso host.Width > 1 Then host.Control.MinimumSize = New Size(host.Width, 0)
+            Next
+            MyBase.OnLayout(e)
+        End Sub
         Public Property ImageMarginGradientBegin As Color
         Public Property ImageMarginGradientEnd As Color
         Public Property ImageMarginGradientMiddle As Color
