@@ -93,21 +93,16 @@ Public Class EditTests
     <Fact>
     Public Sub SpecialCharacterIsInsertedFromItsHexCode()
         Dim m = OpenMain()
-        Dim typer As New Timer With {.Interval = 20}
-        AddHandler typer.Tick, Sub()
-                                   For Each f In Application.OpenForms.OfType(Of Caditor.ASCII)().ToArray()
-                                       f.ASCIIcode.Text = "e9"
-                                       f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
         Try
             m.Box.Text = "caf"
             m.Box.Select(3, 0)
-            typer.Start()
+            AnswerDialogs(New Action(Of Form)(Sub(f)
+                                                  CType(f, Caditor.ASCII).ASCIIcode.Text = "e9"
+                                                  f.DialogResult = DialogResult.OK
+                                              End Sub))
             CallPrivate(m, "InsSpecial", Nothing, Nothing)
             Assert.Equal("café", m.Box.Text)
         Finally
-            typer.Dispose()
             m.Dispose()
         End Try
     End Sub

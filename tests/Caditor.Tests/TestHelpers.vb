@@ -49,19 +49,21 @@ Public Module TestHelpers
         Return m
     End Function
 
-    Private ReadOnly answers As New Queue(Of DialogResult)
+    Private ReadOnly answers As New Queue(Of Object)
+    Private ReadOnly answered As New List(Of Form)
     Private closer As Timer
     ''' <summary>Every modal window that opened, by its title, in turn.</summary>
     Public ReadOnly Seen As New List(Of String)
 
     ''' <summary>
-    ''' Answers the next modal windows (message boxes included) in turn with these results; a
-    ''' window opened after they run out is answered with Cancel.
+    ''' Answers the next modal windows (message boxes included) in turn with these results, each
+    ''' a DialogResult or a step (Action(Of Form)) that fills the window and closes it; a window
+    ''' opened after they run out is answered with Cancel.
     ''' </summary>
-    Public Sub AnswerDialogs(ParamArray results() As DialogResult)
+    Public Sub AnswerDialogs(ParamArray results() As Object)
         answers.Clear()
         Seen.Clear()
-        For Each r As DialogResult In results
+        For Each r As Object In results
             answers.Enqueue(r)
         Next
         If closer Is Nothing Then
@@ -73,9 +75,19 @@ Public Module TestHelpers
 
     Private Sub CloseModal(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If f.Modal AndAlso f.Visible Then
+            ' A window already answered may still show under the one it opened; it is taken again
+            ' once it has been hidden (a file dialog shows its window again).
+            If f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f) Then
+                answered.Add(f)
+                Dim shown As Form = f
+                AddHandler f.VisibleChanged, Sub() answered.Remove(shown)
                 Seen.Add(f.Text)
-                f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.Cancel)
+                Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.Cancel)
+                If TypeOf answer Is Action(Of Form) Then
+                    f.BeginInvoke(CType(answer, Action(Of Form)), f)
+                Else
+                    f.DialogResult = answer
+                End If
                 Exit For
             End If
         Next
