@@ -390,6 +390,7 @@ Partial Class Main
       Else
         FileMenu.Text = "File"
         ItemReopen.Text = "Reopen" : ItemSaveas.Text = "Save As" : ItemPPreview.Text = "Print Preview"
+        ItemPSetup.Text = "Page Setup"
         ItemRecent.Text = "Recent Files" : ItemClear.Text = "Clear List" : ItemExit.Text = "Exit"
         DevNew.Text = "New" : ItemNew.Text = "New"
         DevOpen.Text = "Open" : ItemOpen.Text = "Open"

@@ -72,7 +72,7 @@ Public Partial Class Settings
             Me.ShowSplash.Checked = False
         End If
 
-        If INI.IniRead("startup", "updatez") <> "no" Then
+        If INI.IniRead("startup", "updater") <> "no" Then
             Me.Updates.Checked = True
         Else
             Me.Updates.Checked = False
@@ -223,9 +223,9 @@ Public Partial Class Settings
             INI.IniWrite("startup", "srtf", "no")
         End If
         If Updates.Checked Then
-            INI.IniWrite("startup", "updates", "yes")
+            INI.IniWrite("startup", "updater", "yes")
         Else
-            INI.IniWrite("startup", "updates", "no")
+            INI.IniWrite("startup", "updater", "no")
         End If
         If usageb.Checked Then
             INI.IniWrite("startup", "usage", "yes")
