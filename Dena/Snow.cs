@@ -1,4 +1,5 @@
 using System.Drawing;
+using System.Linq;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 
@@ -55,8 +56,13 @@ namespace Dena
 			BackColor = style != null ? style.Colors["BackColor"] : plainBack;
 			ForeColor = style != null ? style.Colors["ForeColor"] : plainFore;
 			Padding padding = style != null && ncPaint ? new Padding(Frame, Band, Frame, Frame) : plainPadding;
+			// The padding moves docked controls inside the frame; placed ones are moved as much, at their size.
+			var placed = Controls.Cast<Control>().Where(c => c.Dock == DockStyle.None).Select(c => new { c, b = c.Bounds }).ToList();
+			Point shift = new Point(padding.Left - Padding.Left, padding.Top - Padding.Top);
 			ClientSize += new Size(padding.Horizontal - Padding.Horizontal, padding.Vertical - Padding.Vertical);
 			Padding = padding;
+			foreach (var p in placed)
+				p.c.Bounds = new Rectangle(p.b.Location + (Size)shift, p.b.Size);
 			Invalidate();
 		}
 

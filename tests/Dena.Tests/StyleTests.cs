@@ -26,6 +26,8 @@ namespace Dena.Tests
 			Assert.Equal(new[] { "Dena", "Night" }, Style.GetStyleNames());
 			using (Snow form = new Snow()) {
 				form.BackColor = Color.White;
+				Button placed = new Button { Bounds = new Rectangle(10, 10, 50, 20), Anchor = AnchorStyles.Bottom | AnchorStyles.Right };
+				form.Controls.Add(placed);
 				Size plain = form.ClientSize;
 				form.FormStyleName = "Night";
 				form.UseFormStyleManager = true;
@@ -33,6 +35,7 @@ namespace Dena.Tests
 				Assert.Equal(ColorTranslator.FromHtml("#E0E0E0"), form.ForeColor);
 				Assert.True(form.Padding.Top > 0);
 				Assert.Equal(plain, form.ClientSize - form.Padding.Size);
+				Assert.Equal(new Rectangle(10 + form.Padding.Left, 10 + form.Padding.Top, 50, 20), placed.Bounds);
 				form.EnableNCPaint = false;
 				Assert.Equal(Padding.Empty, form.Padding);
 				form.EnableNCPaint = true;
@@ -40,6 +43,7 @@ namespace Dena.Tests
 				Assert.Equal(Color.White, form.BackColor);
 				Assert.Equal(Padding.Empty, form.Padding);
 				Assert.Equal(plain, form.ClientSize);
+				Assert.Equal(new Rectangle(10, 10, 50, 20), placed.Bounds);
 				form.FormStyleName = "Default";
 				form.UseFormStyleManager = true;
 				Assert.Equal(Color.White, form.BackColor);
