@@ -13,29 +13,8 @@ Public Class ASCII
         ASCIIcode.MaxLength = 2
         Dim table As New Button With {.Text = "Table", .Location = New Point(145, 9)}
         AddHandler table.Click, AddressOf ShowTable
-        Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(30, 45)}
-        Dim cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Location = New Point(115, 45)}
-        Controls.AddRange(New Control() {lbl, ASCIIcode, table, ok, cancel})
-        AcceptButton = ok
-        CancelButton = cancel
-        ClientSize = New Size(230, 80)
-        FormBorderStyle = FormBorderStyle.FixedDialog
-        MaximizeBox = False
-        MinimizeBox = False
-        ShowInTaskbar = False
-        StartPosition = FormStartPosition.CenterParent
-        Text = "Special Char"
-        'Dena
-        Dim inif As New IniFile(Application.StartupPath + "\cad.ini")
-        FormStyleName = inif.IniRead("global", "dena")
-        Try
-            Dena.Style.Load(Application.StartupPath + "\dena.cthm")
-            If FormStyleName = "" OrElse FormStyleName = "Default" OrElse FormStyleName = "Windows 2K" Then Throw New Exception
-            UseFormStyleManager = True
-        Catch
-            UseFormStyleManager = False
-            If FormStyleName = "Windows 2K" Then EnableNCPaint = False
-        End Try
+        SmallDialog.AddOkCancel(Me, lbl, ASCIIcode, table)
+        SmallDialog.Prepare(Me, "Special Char", New Size(230, 80))
     End Sub
 
     Private Sub ShowTable(ByVal sender As Object, ByVal e As EventArgs)

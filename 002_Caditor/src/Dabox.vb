@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 '''<summary>The rich-text bar's four alignments</summary>
 Namespace Global
     Public Enum TextAlign
@@ -56,7 +58,7 @@ Namespace Global.Dasyn
         ' busy: the box changes its own text or colours, which is no edit. coloured: the colours are
         ' the highlighter's, not a loaded document's.
         Private busy, loading, coloured, highlight As Boolean
-        Private matcher As System.Text.RegularExpressions.Regex
+        Private matcher As Regex
         Private ReadOnly completeList As New ListBox With {.Visible = False, .Width = 160, .Sorted = True}
 
         Public Sub New()
@@ -220,7 +222,7 @@ Namespace Global.Dasyn
         ''' One pattern with a group per descriptor: the match that starts first wins, and at the same
         ''' place the descriptor added first, so a keyword inside a string or a comment stays theirs.
         ''' </summary>
-        Private Function GetMatcher() As System.Text.RegularExpressions.Regex
+        Private Function GetMatcher() As Regex
             Dim seps As String = ""
             For Each c As Char In Seperators
                 seps &= "\u" & AscW(c).ToString("X4")
@@ -229,11 +231,11 @@ Namespace Global.Dasyn
             Dim parts As New List(Of String)
             For k As Integer = 0 To HighlightDescriptors.Count - 1
                 Dim d As HighlightDescriptor = HighlightDescriptors(k)
-                Dim t As String = System.Text.RegularExpressions.Regex.Escape(d.Token)
+                Dim t As String = Regex.Escape(d.Token)
                 If d.Type = DescriptorType.EndOfLine Then
                     t &= "[^\r\n]*"
                 ElseIf d.Type = DescriptorType.OpenClose Then
-                    t &= "[\s\S]*?(?:" & System.Text.RegularExpressions.Regex.Escape(d.CloseToken) & "|\z)"
+                    t &= "[\s\S]*?(?:" & Regex.Escape(d.CloseToken) & "|\z)"
                 ElseIf d.Recognition = DescriptorRecognition.RegEx Then
                     t = d.Token
                 ElseIf d.Recognition = DescriptorRecognition.WholeWord Then
@@ -243,9 +245,9 @@ Namespace Global.Dasyn
                 End If
                 parts.Add("(?<d" & k & ">" & t & ")")
             Next
-            Dim options As System.Text.RegularExpressions.RegexOptions = If(CaseSensitive, System.Text.RegularExpressions.RegexOptions.None, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Dim options As RegexOptions = If(CaseSensitive, RegexOptions.None, RegexOptions.IgnoreCase)
             Dim pattern As String = String.Join("|", parts)
-            If matcher Is Nothing OrElse matcher.ToString() <> pattern OrElse matcher.Options <> options Then matcher = New System.Text.RegularExpressions.Regex(pattern, options)
+            If matcher Is Nothing OrElse matcher.ToString() <> pattern OrElse matcher.Options <> options Then matcher = New Regex(pattern, options)
             Return matcher
         End Function
 
@@ -255,9 +257,9 @@ Namespace Global.Dasyn
             start = If(start = 0, 0, now.LastIndexOf(ControlChars.Lf, Math.Min(start, now.Length) - 1) + 1)
             finish = now.IndexOfAny({ControlChars.Cr, ControlChars.Lf}, Math.Min(finish, now.Length))
             If finish < 0 Then finish = now.Length
-            Dim found As New List(Of System.Text.RegularExpressions.Match)
+            Dim found As New List(Of Match)
             If HighlightDescriptors.Count > 0 Then
-                For Each m As System.Text.RegularExpressions.Match In GetMatcher().Matches(now)
+                For Each m As Match In GetMatcher().Matches(now)
                     If m.Index >= finish Then Exit For
                     If m.Index + m.Length > start AndAlso m.Length > 0 Then
                         found.Add(m)
@@ -269,7 +271,7 @@ Namespace Global.Dasyn
             Dim selStart As Integer = SelectionStart, selLength As Integer = SelectionLength
             SetColours(start, finish - start, Color.FromName(TextColor.ToString()), Color.FromName(HighlightColor.ToString()), Font)
             busy = True
-            For Each m As System.Text.RegularExpressions.Match In found
+            For Each m As Match In found
                 For k As Integer = 0 To HighlightDescriptors.Count - 1
                     If m.Groups("d" & k).Success Then
                         [Select](m.Index, m.Length)

@@ -13,29 +13,8 @@ Public Class GoToLineDialog
         Dim lbl As New Label With {.Text = "Line (1-" + box.Lines.Length.ToString() + "):", .AutoSize = True, .Location = New Point(10, 14)}
         LineBox.SetBounds(120, 10, 80, 22)
         LineBox.Text = (box.GetLineFromCharIndex(box.SelectionStart) + 1).ToString()
-        Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(30, 45)}
-        Dim cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Location = New Point(115, 45)}
-        Controls.AddRange(New Control() {lbl, LineBox, ok, cancel})
-        AcceptButton = ok
-        CancelButton = cancel
-        ClientSize = New Size(215, 80)
-        FormBorderStyle = FormBorderStyle.FixedDialog
-        MaximizeBox = False
-        MinimizeBox = False
-        ShowInTaskbar = False
-        StartPosition = FormStartPosition.CenterParent
-        Text = "Go To Line"
-        'Dena
-        Dim inif As New IniFile(Application.StartupPath + "\cad.ini")
-        FormStyleName = inif.IniRead("global", "dena")
-        Try
-            Dena.Style.Load(Application.StartupPath + "\dena.cthm")
-            If FormStyleName = "" OrElse FormStyleName = "Default" OrElse FormStyleName = "Windows 2K" Then Throw New Exception
-            UseFormStyleManager = True
-        Catch
-            UseFormStyleManager = False
-            If FormStyleName = "Windows 2K" Then EnableNCPaint = False
-        End Try
+        SmallDialog.AddOkCancel(Me, lbl, LineBox)
+        SmallDialog.Prepare(Me, "Go To Line", New Size(215, 80))
     End Sub
 
     Private Sub GoClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing

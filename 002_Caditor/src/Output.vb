@@ -12,19 +12,6 @@ Public Class Output
         Controls.AddRange(New Control() {ok, box})
         AcceptButton = ok
         CancelButton = ok
-        ShowInTaskbar = False
-        StartPosition = FormStartPosition.CenterParent
-        Me.Text = "Build Output"
-        'Dena
-        Dim inif As New IniFile(Application.StartupPath + "\cad.ini")
-        FormStyleName = inif.IniRead("global", "dena")
-        Try
-            Dena.Style.Load(Application.StartupPath + "\dena.cthm")
-            If FormStyleName = "" OrElse FormStyleName = "Default" OrElse FormStyleName = "Windows 2K" Then Throw New Exception
-            UseFormStyleManager = True
-        Catch
-            UseFormStyleManager = False
-            If FormStyleName = "Windows 2K" Then EnableNCPaint = False
-        End Try
+        SmallDialog.Prepare(Me, "Build Output", ClientSize)
     End Sub
 End Class
