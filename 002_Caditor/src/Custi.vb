@@ -55,7 +55,18 @@ Namespace Global.Custi
                 If host.Control.MinimumSize.Width = 0 AndAlso host.Width > 1 Then host.Control.MinimumSize = New Size(host.Width, 0)
             Next
             MyBase.OnLayout(e)
+            ' Mono takes an item's shortcut only if the item is laid out when the key is set, and the
+            ' designer sets it while the strip's layout is suspended: it is set again once.
+            For Each item As ToolStripMenuItem In Items.OfType(Of ToolStripMenuItem)()
+                If item.ShortcutKeys <> Keys.None AndAlso item.Placement <> ToolStripItemPlacement.None AndAlso Not keyed.Contains(item) Then
+                    keyed.Add(item)
+                    Dim k As Keys = item.ShortcutKeys
+                    item.ShortcutKeys = Keys.None
+                    item.ShortcutKeys = k
+                End If
+            Next
         End Sub
+        Private ReadOnly keyed As New List(Of ToolStripMenuItem)
         Public Property ImageMarginGradientBegin As Color
         Public Property ImageMarginGradientEnd As Color
         Public Property ImageMarginGradientMiddle As Color

@@ -102,12 +102,24 @@ Namespace Global.Dasyn
             End Set
         End Property
 
-        ' A loaded RTF document keeps its own colours and fonts.
+        ' Mono's Lines drops an empty last line, and with it the text's last line break.
+        Public Shadows Property Lines As String()
+            Get
+                Return MyBase.Lines
+            End Get
+            Set(ByVal value As String())
+                Text = String.Join(vbLf, value)
+            End Set
+        End Property
+
+        ' A loaded RTF document keeps its own colours and fonts. Text that is not RTF is refused, as on
+        ' Windows (Mono would read it as RTF and drop its line breaks).
         Public Shadows Property Rtf As String
             Get
                 Return MyBase.Rtf
             End Get
             Set(ByVal value As String)
+                If value <> "" AndAlso Not value.StartsWith("{\rtf") Then Throw New ArgumentException("File format is not valid.")
                 loading = True
                 Try
                     MyBase.Rtf = value
@@ -116,6 +128,40 @@ Namespace Global.Dasyn
                 End Try
                 coloured = False
                 ClearUndo()
+            End Set
+        End Property
+
+        ' Mono throws where it finds no font for the selection; Windows gives Nothing.
+        Public Shadows Property SelectionFont As Font
+            Get
+                Try
+                    Return MyBase.SelectionFont
+                Catch ex As NullReferenceException
+                    Return Nothing
+                End Try
+            End Get
+            Set(ByVal value As Font)
+                MyBase.SelectionFont = value
+            End Set
+        End Property
+
+        ' Mono's SelectionStart keeps the selection's length from before the text was set.
+        Public Shadows Property SelectionStart As Integer
+            Get
+                Return MyBase.SelectionStart
+            End Get
+            Set(ByVal value As Integer)
+                [Select](value, SelectionLength)
+            End Set
+        End Property
+
+        ' Mono counts each line break in the selection twice.
+        Public Shadows Property SelectionLength As Integer
+            Get
+                Return SelectedText.Length
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.SelectionLength = value
             End Set
         End Property
 
@@ -187,6 +233,7 @@ Namespace Global.Dasyn
             lastText = MyBase.Text
             completeList.Hide()
             MyBase.OnTextChanged(EventArgs.Empty)
+            MyBase.OnSelectionChanged(EventArgs.Empty)
         End Sub
 #End Region
 
@@ -211,6 +258,8 @@ Namespace Global.Dasyn
             last = Snapshot()
             lastText = now
             MyBase.OnTextChanged(e)
+            ' A change moves the caret, which Mono does not always tell (Ctrl+A, then Delete).
+            MyBase.OnSelectionChanged(e)
         End Sub
 
         Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)

@@ -201,7 +201,6 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
         ' selLength holds the line index of the selection end, not a length.
         Dim sStartLine As Integer = Box.GetLineFromCharIndex(Box.SelectionStart)
         Dim selLength As Integer = Box.GetLineFromCharIndex(Box.SelectionStart + Box.SelectionLength)
-        Dim eEndLine As Integer = sStartLine + selLength
         If e.KeyCode = System.Windows.Forms.Keys.Tab AndAlso selLength - sStartLine > 0 Then
             e.SuppressKeyPress = True
             Dim aLines As String() = Box.Lines
@@ -212,7 +211,8 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
             ' Assigning Lines replaces the whole text.
             Box.Lines = aLines
             e.Handled = True
-            Box.SelectionStart = eEndLine
+            ' The caret goes to the end of the selection's last line.
+            Box.SelectionStart = Box.GetFirstCharIndexFromLine(selLength) + aLines(selLength).Length
         End If
     End Sub
 

@@ -37,6 +37,8 @@ Public Class EditTests
         Dim m = OpenMain()
         Try
             Dim find As ToolStripTextBox = GetPrivate(m, "FindBox")
+            Assert.True(Press(m, Keys.Control Or Keys.F))
+            Assert.True(CType(GetPrivate(m, "FindPanel"), Panel).Visible)
             m.Box.Text = "Foo foo food foo"
             m.Box.Select(0, 0)
             find.Text = "foo"
@@ -60,6 +62,28 @@ Public Class EditTests
             AnswerDialogs(DialogResult.OK)
             CallPrivate(m, "FindPress", find, Enter)
             Assert.Equal({"Find"}, Seen)
+        Finally
+            m.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TabIndentsTheSelectedLinesAndTheStatusLineFollowsEachChange()
+        Dim m = OpenMain()
+        Try
+            Dim status As ToolStripStatusLabel = GetPrivate(m, "CurLine")
+            m.Box.Text = "1" & vbLf & "2" & vbLf & "3" & vbLf & "4" & vbLf
+            m.Box.Select(2, 3)
+            CallPrivate(m, "KeyPr", m.Box, New KeyEventArgs(Keys.Tab))
+            Assert.Equal("1" & vbLf & vbTab & "2" & vbLf & vbTab & "3" & vbLf & "4" & vbLf, m.Box.Text)
+            ' The caret ends the last indented line.
+            Assert.Equal(7, m.Box.SelectionStart)
+            Assert.Equal("Line 3/5", status.Text)
+            CallPrivate(m, "SelectAll", Nothing, Nothing)
+            CallPrivate(m, "Delete", Nothing, Nothing)
+            Assert.Equal("Line 1/1", status.Text)
+            CallPrivate(m, "Undo", Nothing, Nothing)
+            Assert.EndsWith("/5", status.Text)
         Finally
             m.Dispose()
         End Try

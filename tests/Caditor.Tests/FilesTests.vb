@@ -9,7 +9,9 @@ Public Class FilesTests
 
     <Fact>
     Public Sub OpenedFilesKeepTheirTabsAndReopenReadsAgain()
-        Dim a As String = TempFile("alpha"), b As String = TempFile("beta")
+        ' Plain text that RTF would spoil: line breaks, braces and a backslash.
+        Dim aText As String = "alpha {1}" & vbLf & "\par b"
+        Dim a As String = TempFile(aText), b As String = TempFile("beta")
         Dim m = OpenMain()
         Try
             Dim tabs As TabControl = GetPrivate(m, "MainTabs")
@@ -21,7 +23,8 @@ Public Class FilesTests
             m.Box.AppendText("!")
             Assert.EndsWith("* - Caditor '09 Daylight", m.Text)
             tabs.SelectedIndex = 0
-            Assert.Equal("alpha", m.Box.Text)
+            Assert.Equal(aText, m.Box.Text)
+            Assert.Equal(Path.GetFileName(a) & " - Caditor '09 Daylight", m.Text)
             tabs.SelectedIndex = 1
             Assert.Equal("beta!", m.Box.Text)
             File.WriteAllText(b, "gamma")
@@ -31,7 +34,7 @@ Public Class FilesTests
             ' Reopen put b first again, so the third recent item is a: it opens in a tab of its own.
             CallPrivate(m, "GoTo3", Nothing, Nothing)
             Assert.Equal(3, tabs.TabCount)
-            Assert.Equal("alpha", m.Box.Text)
+            Assert.Equal(aText, m.Box.Text)
             AnswerDialogs(DialogResult.OK)
             CallPrivate(m, "OpenFile", a & ".missing")
             Assert.Equal({"Open File Error"}, Seen)
@@ -82,7 +85,7 @@ Public Class FilesTests
         m.Close()
         Assert.False(m.IsDisposed)
         AnswerDialogs(DialogResult.No)
-        CallPrivate(m, "CloseTab", Nothing, Nothing)
+        Assert.True(Press(m, Keys.Control Or Keys.W))
         Assert.Equal(1, tabs.TabCount)
         AnswerDialogs()
         m.Close()

@@ -21,6 +21,12 @@ Public Module TestHelpers
         Throw New MissingMethodException(target.GetType().Name, name)
     End Function
 
+    ''' <summary>Presses a shortcut in the window's text box, as Mono hands the key to the window.</summary>
+    Public Function Press(ByVal m As Caditor.Main, ByVal keys As Keys) As Boolean
+        Dim msg As Message = Message.Create(m.Box.Handle, &H100, IntPtr.Zero, IntPtr.Zero)
+        Return CallPrivate(m, "ProcessCmdKey", msg, keys)
+    End Function
+
     Public Function GetPrivate(ByVal target As Object, ByVal name As String) As Object
         Dim f As FieldInfo = target.GetType().GetField(name, All)
         If f IsNot Nothing Then Return f.GetValue(target)
