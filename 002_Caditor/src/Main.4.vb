@@ -18,7 +18,7 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
     Private Sub DownlC(ByVal sender As Object, ByVal e As EventArgs)
         Dim d As New FTP()
         If (d.ShowDialog() = DialogResult.OK) Then
-            Download(d.File, d.User, d.Pass)
+            If Not Download(d.File, d.User, d.Pass) Then Return
             cur = Nothing
             cf = Path.GetFileName(d.File + " (FTP)")
             MainTabs.SelectedTab.Text = cf

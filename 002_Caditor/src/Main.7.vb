@@ -27,9 +27,10 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Reads the remote file in enc into a new tab; a failed download leaves no tab behind.
+    ''' Reads the remote file in enc into a new tab; a failed download leaves no tab behind and
+    ''' returns False, so the caller leaves the open tab as it was.
     ''' </summary>
-    Private Sub Download(ByVal file As String, ByVal user As String, ByVal pass As String)
+    Private Function Download(ByVal file As String, ByVal user As String, ByVal pass As String) As Boolean
         Try
             Dim req As FtpWebRequest = CType(WebRequest.Create("ftp://" + file), FtpWebRequest)
             req.Method = WebRequestMethods.Ftp.DownloadFile
@@ -40,10 +41,12 @@ Partial Public Class Main
             End Using
             NewFile(Nothing, Nothing)
             Box.Text = content
+            Return True
         Catch ex As Exception
             [Error](ex.Message, 10)
+            Return False
         End Try
-    End Sub
+    End Function
 #End Region
 
 #Region "Help"

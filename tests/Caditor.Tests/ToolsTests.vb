@@ -220,6 +220,7 @@ Public Class ToolsTests
             CallPrivate(m, "DownlC", Nothing, Nothing)
             Assert.Equal({"Caditor FTP", "Download Error"}, Seen)
             Assert.Equal(2, tabs.TabCount)
+            Assert.Equal("up.txt (FTP)", tabs.SelectedTab.Text)
         Finally
             If m IsNot Nothing Then m.Dispose()
             ftpd.Kill()
