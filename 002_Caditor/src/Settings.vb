@@ -291,8 +291,8 @@ Public Partial Class Settings
 
         ' In VB "\n" is the two characters backslash and n, not a line break, so each multi-line
         ' command is stored on one INI line. For example, "make" + CRLF + "run" is saved as
-        ' make\nrun. CRLF holds no regex metacharacters, so the pattern matches it literally.
-        Dim r As Regex = New Regex(vbCrLf)
+        ' make\nrun. The pattern takes CRLF and LF alone, which Mono's text box puts between lines.
+        Dim r As Regex = New Regex("\r?\n")
 
         INI.IniWrite("misc", "build", r.Replace(cBox.Text, "\n"))
         INI.IniWrite("misc", "out", r.Replace(runBox.Text, "\n"))

@@ -4,7 +4,11 @@ Public Class SettingsTests
         Dim m = OpenMain("global", "dena", "Dena", "startup", "state", "Maximized", "editor", "wwd", "yes", "editor", "rtl", "yes",
                          "misc", "dcomp", "no", "misc", "build", "make\nrun", "dasyn", "key", "3", "recent", "pause", "yes")
         Try
-            AnswerDialogs(New Action(Of Form)(Sub(f) CType(GetPrivate(f, "OKbutton"), Button).PerformClick()))
+            ' Lines typed into Mono's text box are parted by LF alone.
+            AnswerDialogs(New Action(Of Form)(Sub(f)
+                                                  CType(GetPrivate(f, "cBox"), TextBox).Text = "make" & vbLf & "run"
+                                                  CType(GetPrivate(f, "OKbutton"), Button).PerformClick()
+                                              End Sub))
             CallPrivate(m, "ShowSettings", Nothing, Nothing)
             Dim ini As New Caditor.IniFile(Path.Combine(Application.StartupPath, "cad.ini"))
             For Each k As String In {"global|dena|Dena", "startup|state|Maximized", "startup|updater|no", "startup|usage|no", "editor|wwd|yes",
