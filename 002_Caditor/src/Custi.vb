@@ -8,10 +8,11 @@ Namespace Global.Custi
         Sub New(ByVal table As ProfessionalColorTable)
             MyBase.New(table)
         End Sub
-        'The strip's gradient, then its background image over it
+        'The strip's gradient, then its background image over it. Mono paints nothing behind a drop-down
+        'with a background image (it shows black), so such a drop-down (the context menus) is drawn as a strip.
         Protected Overrides Sub OnRenderToolStripBackground(ByVal e As ToolStripRenderEventArgs)
             Dim s As ToolStrip = e.ToolStrip, r As Rectangle = s.ClientRectangle, t As ProfessionalColorTable = ColorTable
-            If TypeOf s Is ToolStripDropDown OrElse r.Width = 0 OrElse r.Height = 0 Then
+            If (TypeOf s Is ToolStripDropDown AndAlso s.BackgroundImage Is Nothing) OrElse r.Width = 0 OrElse r.Height = 0 Then
                 MyBase.OnRenderToolStripBackground(e)
                 Return
             End If

@@ -54,6 +54,8 @@ Partial Class Main
   Sub New()
     Try
       InitializeComponent()
+      TBRight.Renderer = New Custi.StripRenderer(New ProfessionalColorTable())
+      RightTabs.Renderer = TBRight.Renderer
     Catch ex As Exception
       ' Errors thrown while building the form are reported with code 0 rather than passed to the
       ' caller.

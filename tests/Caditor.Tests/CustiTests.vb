@@ -45,6 +45,9 @@ Public Class CustiTests
             Near(menu.MenuStripGradientBegin, b.GetPixel(0, b.Height - 1))
             Dim r As Rectangle = tabs.GetTabRect(0)
             Near(tabs.TBackColor, Snap(tabs).GetPixel(r.X + 3, r.Bottom - 3))
+            ' Mono paints nothing behind a context menu that has a background image.
+            Dim right As ContextMenuStrip = GetPrivate(m, "TBRight")
+            Near(New ProfessionalColorTable().ToolStripGradientBegin, Snap(right).GetPixel(right.Width \ 2, 2))
         Finally
             m.Dispose()
         End Try
