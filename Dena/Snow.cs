@@ -66,6 +66,23 @@ namespace Dena
 			Invalidate();
 		}
 
+		/// <summary>Mono draws a button's text inside its bounds less 4 pixels a side, and none of it when its line is taller
+		/// than that (a 23 pixel button in Verdana 9.75, which DejaVu Sans stands in for): such a button grows to its line.</summary>
+		protected override void OnLoad(System.EventArgs e)
+		{
+			base.OnLoad(e);
+			FitButtons(Controls);
+		}
+
+		static void FitButtons(Control.ControlCollection controls)
+		{
+			foreach (Control c in controls) {
+				if (c is Button)
+					c.Height = System.Math.Max(c.Height, TextRenderer.MeasureText(c.Text, c.Font).Height + 8);
+				FitButtons(c.Controls);
+			}
+		}
+
 		protected override void OnTextChanged(System.EventArgs e)
 		{
 			base.OnTextChanged(e);

@@ -51,6 +51,20 @@ namespace Dena.Tests
 		}
 
 		[Fact]
+		public void ShownSnowGrowsButtonsTooLowForTheirLine()
+		{
+			using (Snow form = new Snow { Font = new Font("Verdana", 9.75f) }) {
+				Panel panel = new Panel { Dock = DockStyle.Fill };
+				Button low = new Button { Text = "OK", Height = 12 }, tall = new Button { Text = "OK", Height = 40 };
+				panel.Controls.AddRange(new Control[] { low, tall });
+				form.Controls.Add(panel);
+				form.Show();
+				Assert.Equal(TextRenderer.MeasureText("OK", low.Font).Height + 8, low.Height);
+				Assert.Equal(40, tall.Height);
+			}
+		}
+
+		[Fact]
 		public void MissingOrBadFileThrowsAndKeepsTheStylesLoadedBefore()
 		{
 			Style.Load(WriteSheet(Sheet));
