@@ -74,6 +74,7 @@ namespace Synolor
 			else
 			{
 				Passbox.Enabled = true;
+				Passbox.Text = "";
 			}
 		}
 

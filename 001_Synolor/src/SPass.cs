@@ -106,11 +106,14 @@ namespace Synolor
 		}
 		
 		private bool saveFile(String title,String filterString,String outputString) {
-				if(SaveKeys.ShowDialog() == DialogResult.OK) {
+				SaveKeys.Title = title;
+				SaveKeys.Filter = filterString;
+				DialogResult result = SaveKeys.ShowDialog();
+				if(result == DialogResult.OK) {
 					try {
-						StreamWriter sw = new StreamWriter(SaveKeys.FileName,false);
-						if(outputString != null) { sw.Write(outputString);}
-						sw.Close();
+						using (StreamWriter sw = new StreamWriter(SaveKeys.FileName,false)) {
+							if(outputString != null) { sw.Write(outputString);}
+						}
 						return true;
 					}
 					catch(Exception ex) {
@@ -119,7 +122,7 @@ namespace Synolor
 					}
 				}
 				else {
-					if(SaveKeys.ShowDialog() == DialogResult.Cancel) {
+					if(result == DialogResult.Cancel) {
 						return true;
 					}
 					return false;

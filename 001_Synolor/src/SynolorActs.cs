@@ -66,8 +66,9 @@ namespace Synolor {
 		
 		public String Import(String file) {
 			BinaryReader b = new BinaryReader(File.Open(file,FileMode.Open));
-			string s = b.ReadString();
-			b.Close();
+			string s;
+			try { s = b.ReadString(); }
+			finally { b.Close(); }
 			string outs = null;
 			GPass g = new GPass();
 			if(g.ShowDialog() == DialogResult.OK)

@@ -118,6 +118,13 @@ namespace Synolor.Tests
 				Assert.StartsWith("<BitStrength>512</BitStrength><RSAKeyValue>", File.ReadAllText("key.pke"));
 				Assert.Equal(Text, acts.Import("doc.syn"));
 			}
+			File.Delete("key2.pke");
+			// Cancelling the private key's dialog goes on to the public key's.
+			using (Dialogs d = new Dialogs(Pass("RSA", ""), generate, Cancel, Choose("key2.pke"))) {
+				new SynolorActs().Export(Text, "doc2.syn");
+				Assert.Equal(new[] { "Set Password", "Generate Keys", "Save Private Key As", "Save Public Key As" }, d.Seen);
+				Assert.True(File.Exists("key2.pke"));
+			}
 		}
 
 		[Fact]
