@@ -267,6 +267,7 @@ Partial Class Main
       req.UserAgent = "Caditor"
       req.Referer = "http://www.editor-home.example"
       Dim resp As Net.HttpWebResponse = req.GetResponse
+      resp.Close()
     Catch
 
     End Try

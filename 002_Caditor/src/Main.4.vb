@@ -120,7 +120,8 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
 
     Private Sub BRun(ByVal sender As Object, ByVal e As EventArgs)
         ' Compile runs on this thread here, so the run step starts only after the build has ended
-        ' and its output dialog is closed.
+        ' and its output dialog is closed. Saves first, as Build does.
+        SaveFile(Nothing, Nothing)
         Compile()
         If i.IniRead("misc", "dcomp") <> "yes" Then
             RunF()
@@ -360,12 +361,12 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
     Private Function CheckFavs() As Boolean
         If File.Exists(app + "\fav.ini") Then
             ' The count includes the "[Fav]" header, so entries f1 to f(lines-1) are read: a
-            ' header and 3 entries give 4 lines and keys f1 to f3. With only the header, the loop
-            ' adds nothing. Keys are read as contiguous, which holds because AddtoFav fills the
-            ' first free key.
+            ' header and 3 entries give 4 lines and keys f1 to f3. Only the header, with or without
+            ' its line feed, shows No Items. Keys are read as contiguous, which holds because
+            ' AddtoFav fills the first free key.
             Dim lines As Long = CountLines(app + "\fav.ini", True)
             Dim fav As New IniFile(app + "\fav.ini")
-            If lines < 1 Then
+            If lines <= 1 Then
                 ' Clear also drops NoFavItem, so it is added back here.
                 FavMenu.DropDownItems.Clear()
                 FavMenu.DropDownItems.Add(NoFavItem)
@@ -409,7 +410,7 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
     End Sub
 
     Private Sub ClearFavs(ByVal sender As Object, ByVal e As EventArgs)
-        ' Leaves only the section header, which CheckFavs counts as one line.
+        ' Leaves only the section header, which CheckFavs reads as no entries.
         Dim fav As New StreamWriter(app + "\fav.ini")
         fav.Write("[Fav]")
         fav.Close()

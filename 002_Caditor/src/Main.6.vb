@@ -214,6 +214,8 @@ Partial Public Class Main
         italic = If(ItalicButton.Checked, FontStyle.Italic, FontStyle.Regular)
         under = If(UnderlineButton.Checked, FontStyle.Underline, FontStyle.Regular)
         strike = If(StrikeButton.Checked, FontStyle.Strikeout, FontStyle.Regular)
+        ' A selection of mixed fonts has no SelectionFont to restyle.
+        If Box.SelectionFont Is Nothing Then Exit Sub
         Box.SelectionFont = New Font(Box.SelectionFont, bold Or italic Or under Or strike)
         ' Mono redraws only the first line of a longer selection by itself.
         Box.Invalidate()

@@ -53,10 +53,12 @@ Public Class SReplace
   Private Sub ReplaceAll(ByVal sender As Object, ByVal e As EventArgs) Handles repallbtn.Click
     If CheckEmp() Then
       Dim rx As Regex = GetRegExpression()
+      If rx Is Nothing Then Return
 
       Dim pos As Integer = dab.SelectionStart
 
-      Dim newstr As String = rx.Replace(dab.Text, repbox.Text)
+      ' Plain text is put in as typed, as Replace does, so "$" takes no substitution there.
+      Dim newstr As String = rx.Replace(dab.Text, If(useregex.Checked OrElse usewild.Checked, repbox.Text, repbox.Text.Replace("$", "$$")))
 
       ' If the text is unchanged, nothing matched.
       If dab.Text <> newstr Then
@@ -74,6 +76,7 @@ Public Class SReplace
   Private Sub Replace(ByVal sender As Object, ByVal e As EventArgs) Handles repbtn.Click
     If CheckEmp() Then
       Dim rx As Regex = GetRegExpression()
+      If rx Is Nothing Then Return
       Dim found As Match = rx.Match(dab.SelectedText)
 
       If found.Success Then
@@ -106,11 +109,17 @@ Public Class SReplace
       findString = String.Format("{0}{1}{0}", "\b", findString)
     End If
 
-    If CaseSen.Checked Then
-      Return New Regex(findString)
-    Else
-      Return New Regex(findString, RegexOptions.IgnoreCase)
-    End If
+    ' A pattern that is not valid is reported and gives Nothing.
+    Try
+      If CaseSen.Checked Then
+        Return New Regex(findString)
+      Else
+        Return New Regex(findString, RegexOptions.IgnoreCase)
+      End If
+    Catch ex As ArgumentException
+      MessageBox.Show(ex.Message, "Invalid Pattern", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Return Nothing
+    End Try
   End Function
 
 End Class

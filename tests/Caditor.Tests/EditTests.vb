@@ -68,6 +68,31 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub ReplaceDialogReplacesEveryMatchAndReportsAPatternThatIsNotValid()
+        Dim m = OpenMain()
+        Try
+            m.Box.Text = "one two one"
+            CallPrivate(m, "Replace", Nothing, Nothing)
+            Dim r As Caditor.SReplace = Application.OpenForms.OfType(Of Caditor.SReplace)().Single()
+            GetPrivate(r, "findbox").Text = "one"
+            GetPrivate(r, "repbox").Text = "1"
+            AnswerDialogs(DialogResult.OK)
+            GetPrivate(r, "repallbtn").PerformClick()
+            Assert.Equal("1 two 1", m.Box.Text)
+            GetPrivate(r, "useregex").Checked = True
+            GetPrivate(r, "findbox").Text = "t(o"
+            AnswerDialogs(DialogResult.OK, DialogResult.OK)
+            GetPrivate(r, "repbtn").PerformClick()
+            GetPrivate(r, "repallbtn").PerformClick()
+            Assert.Equal({"Invalid Pattern", "Invalid Pattern"}, Seen)
+            Assert.Equal("1 two 1", m.Box.Text)
+            r.Dispose()
+        Finally
+            m.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TabIndentsTheSelectedLinesAndTheStatusLineFollowsEachChange()
         Dim m = OpenMain()
         Try
@@ -179,6 +204,11 @@ Public Class EditTests
             m.Box.Select(6, 4)
             Assert.Equal(FontStyle.Bold Or FontStyle.Strikeout, m.Box.SelectionFont.Style)
             Assert.Equal(20.0F, m.Box.SelectionFont.Size)
+            m.Box.Select(0, 5)
+            Assert.False(m.Box.SelectionFont.Bold)
+            ' A selection of mixed fonts has no SelectionFont: the bar and Bold leave it as it is.
+            m.Box.Select(0, 10)
+            GetPrivate(m, "BoldButton").PerformClick()
             m.Box.Select(0, 5)
             Assert.False(m.Box.SelectionFont.Bold)
             GetPrivate(m, "FontSize").Text = "big"

@@ -86,6 +86,26 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
+    Public Sub BuildAndRunSavesTheTextBeforeTheBuild()
+        Dim p As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        File.WriteAllText(p, "old")
+        Dim m = OpenMain("misc", "dcomp", "no", "misc", "build", "echo [name]")
+        Try
+            CallPrivate(m, "OpenFile", p)
+            m.Box.Text = "new"
+            ' Mono can't start the batch file (see the README).
+            Try
+                CallPrivate(m, "BRun", Nothing, Nothing)
+            Catch ex As ComponentModel.Win32Exception
+            End Try
+            Assert.Equal("new", File.ReadAllText(p))
+            Assert.Equal("echo " & Path.GetFileName(p), File.ReadAllText(Path.Combine(Application.StartupPath, "tmp", "build.bat")))
+        Finally
+            m.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InstallRegistersAndFailsWithTheSiteDown()
         Dim start As Reflection.MethodInfo = GetType(Caditor.Main).Assembly.GetType("Caditor.Start").GetMethod("Main")
         Using site As New Site("OK")
