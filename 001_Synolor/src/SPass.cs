@@ -91,8 +91,6 @@ namespace Synolor
 					string xmlString = "<BitStrength>" + size.ToString() + "</BitStrength>" + rsaCryptoServiceProvider.ToXmlString(true);
 					string pubKey = "<BitStrength>" + size.ToString() + "</BitStrength>" + rsaCryptoServiceProvider.ToXmlString(false);
 					if(saveFile("Save Private Key As","Private Keys ( *.kez )|*.kez",xmlString)) {
-						SaveKeys.Title = "Save Public Key As";
-						SaveKeys.Filter = "Public Keys ( *.pke )|*.pke";
 						SaveKeys.FileName = "";
 						do {}while(!saveFile("Save Public Key As","Public Keys ( *.pke )|*.pke",pubKey));
 					}
