@@ -54,8 +54,7 @@ namespace Synolor
 					                MessageBoxIcon.Warning);
 
 				}
-				bool flag = VerifyPass();
-				if(flag == false){
+				if(VerifyPass() == false){
 					e.Cancel = true;
 				}
 				if(AESbtn.Checked){

@@ -56,8 +56,8 @@ namespace Synolor {
 					File.Delete(Loc);
 
 				}
-				using (BinaryWriter br = new BinaryWriter(File.Open(Loc,FileMode.Create))){
-						br.Write(cryp);
+				using (BinaryWriter bw = new BinaryWriter(File.Open(Loc,FileMode.Create))){
+						bw.Write(cryp);
 				}
 			}
 			return flag;
@@ -85,8 +85,7 @@ namespace Synolor {
 				}
 				else if (g.alg == "RSA" && File.Exists(g.Passbox.Text))
 				{
-					string name = g.Passbox.Text;
-					StreamReader sr = new StreamReader(name,true);
+					StreamReader sr = new StreamReader(g.Passbox.Text,true);
 					string all = sr.ReadToEnd();
 					sr.Close();
 					string bits = all.Substring(0,all.IndexOf("</BitStrength>")+14);
@@ -131,8 +130,7 @@ namespace Synolor {
 	        CryptoStream cs = new CryptoStream(ms, alg.CreateEncryptor(), CryptoStreamMode.Write);
 	        cs.Write(clearData, 0, clearData.Length);
 	        cs.Close();
-	        byte[] encryptedData = ms.ToArray();
-	        return encryptedData;
+	        return ms.ToArray();
 	    }
 		
 		public static string AESdec(string cipherText, string Password)
@@ -152,8 +150,7 @@ namespace Synolor {
 	        CryptoStream cs = new CryptoStream(ms, alg.CreateDecryptor(), CryptoStreamMode.Write);
 	        cs.Write(cipherData, 0, cipherData.Length);
 	        cs.Close();
-	        byte[] decryptedData = ms.ToArray();
-	        return decryptedData;
+	        return ms.ToArray();
 	    }
 		
 		public static String DESenc(String orig, String pass) {
