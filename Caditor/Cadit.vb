@@ -57,7 +57,7 @@ Friend NotInheritable Class Cadit
         Public Property Main() As Main
             <System.Diagnostics.DebuggerStepThrough()> _
             Get
-                Return GetForm(Main_instance, Form1_isCreating)
+                Return GetForm(Main_instance, Main_isCreating)
             End Get
             <System.Diagnostics.DebuggerStepThrough()> _
             Set(ByVal value As Main)
@@ -65,7 +65,7 @@ Friend NotInheritable Class Cadit
             End Set
         End Property
 
-        Private Form1_isCreating As Boolean
+        Private Main_isCreating As Boolean
         ''' <summary>
         ''' Returns the cached form, or builds a new one when none exists or the old one was
         ''' disposed.

@@ -49,8 +49,7 @@ Public Partial Class Settings
         End If
 
         '//Load themes from the style manager
-        Dim styleNames As String() = Dena.Style.GetStyleNames()
-        Me.bTheme.Items.AddRange(styleNames)
+        Me.bTheme.Items.AddRange(Dena.Style.GetStyleNames())
 
         '//Select current items in the Lang and Dena comboboxes (if it exists)
         Dim INI As IniFile = New IniFile(Application.StartupPath + "\cad.ini")

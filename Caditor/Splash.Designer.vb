@@ -82,7 +82,7 @@ Partial Class Splash
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
-        Me.BackgroundImage = CType(Global.Caditor.Properties.Resources.splash, System.Drawing.Image)
+        Me.BackgroundImage = Global.Caditor.Properties.Resources.splash
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.ClientSize = New System.Drawing.Size(400, 200)
         Me.Controls.Add(Me.copy)

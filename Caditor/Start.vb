@@ -14,10 +14,10 @@ Module Start
         If args.Length = 0 Then
 
             ' go to splash screen
-            Dim md As IniFile
-            md = New IniFile(Application.StartupPath + "\cad.ini")
+            Dim inif As IniFile
+            inif = New IniFile(Application.StartupPath + "\cad.ini")
             ' A missing or empty setting counts as yes, so the splash shows by default.
-            If md.IniRead("startup", "splash") = "yes" OrElse md.IniRead("startup", "splash") = "" Then
+            If inif.IniRead("startup", "splash") = "yes" OrElse inif.IniRead("startup", "splash") = "" Then
                 ' Run blocks until the splash closes, then the main window starts.
                 Application.Run(New Splash)
 
@@ -47,12 +47,11 @@ Module Start
         Else
 
             ' run main opening the thing
-            Dim main0 As Main = New Main
+            Dim mainForm As Main = New Main
             ' Any other first argument is taken as the file path to open.
-            Dim th As String = Convert.ToString(args(0))
-            main0.Selected = th
+            mainForm.Selected = args(0)
 
-            Application.Run(main0)
+            Application.Run(mainForm)
 
         End If
 
