@@ -39,19 +39,18 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
         Dim rn As New Regex("\[name\]")
         Dim nameN As String = rn.Replace(pathP, Path.GetFileName(cur))
         Dim re As New Regex("\[noex\]")
-        Dim noexE As String = re.Replace(nameN, Path.GetFileNameWithoutExtension(cur))
-        Return noexE
+        Return re.Replace(nameN, Path.GetFileNameWithoutExtension(cur))
     End Function
 
-    Private Sub WriteTMP(ByVal [file] As String, ByVal [str] As String)
+    Private Sub WriteTMP(ByVal file As String, ByVal str As String)
         If (Directory.Exists(app + "\tmp")) = False Then
             Directory.CreateDirectory(app + "\tmp")
         End If
         ' Any earlier file of the same name in app\tmp is overwritten.
-        Dim w As TextWriter = New StreamWriter(app + "\tmp\" + [file])
+        Dim w As TextWriter = New StreamWriter(app + "\tmp\" + file)
         ' VB has no string escapes, so "\n" here is a literal backslash and n. This lets a
         ' one-line setting hold several batch lines, e.g. "make\npause" becomes two lines.
-        w.Write([str].Replace("\n", vbCrLf))
+        w.Write(str.Replace("\n", vbCrLf))
         w.Close()
     End Sub
 
@@ -72,8 +71,7 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
     End Sub
 
     Private Sub Compile()
-        Dim comp As String = DoRegex(i.IniRead("misc", "build"))
-        WriteTMP("build.bat", comp)
+        WriteTMP("build.bat", DoRegex(i.IniRead("misc", "build")))
         Dim psi As New ProcessStartInfo()
         psi.FileName = app + "\tmp\build.bat"
         psi.RedirectStandardOutput = True
@@ -89,8 +87,7 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
     End Sub
 
     Private Sub RunF()
-        Dim f As String = DoRegex(i.IniRead("misc", "out"))
-        WriteTMP("run.bat", f)
+        WriteTMP("run.bat", DoRegex(i.IniRead("misc", "out")))
         Diagnostics.Process.Start(app + "\tmp\run.bat")
     End Sub
 
@@ -176,8 +173,8 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
                 ' KeyDown comes before the Enter is inserted, so the caret is still on the old
                 ' line. SendKeys queues the indent to be typed after the new line exists.
                 Select Case e.KeyValue
-                    Case 13
-                        Dim line As String = Convert.ToString(Box.Lines.GetValue(Box.GetLineFromCharIndex(Box.SelectionStart - 1)))
+                    Case Keys.Enter
+                        Dim line As String = Box.Lines(Box.GetLineFromCharIndex(Box.SelectionStart - 1))
                         Dim add As String = ""
                         ' Copies the old line's leading tabs and spaces, stopping at the first
                         ' other character. "{TAB}" is the SendKeys token for a tab, e.g. tab,
@@ -199,21 +196,20 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
             End Try
 
         End If
-        ' selLength holds the line index of the selection end, not a length.
         Dim sStartLine As Integer = Box.GetLineFromCharIndex(Box.SelectionStart)
-        Dim selLength As Integer = Box.GetLineFromCharIndex(Box.SelectionStart + Box.SelectionLength)
-        If e.KeyCode = System.Windows.Forms.Keys.Tab AndAlso selLength - sStartLine > 0 Then
+        Dim sEndLine As Integer = Box.GetLineFromCharIndex(Box.SelectionStart + Box.SelectionLength)
+        If e.KeyCode = System.Windows.Forms.Keys.Tab AndAlso sEndLine - sStartLine > 0 Then
             e.SuppressKeyPress = True
             Dim aLines As String() = Box.Lines
-            While sStartLine <= selLength
-                aLines(sStartLine) = [Char].ConvertFromUtf32(9) + aLines(sStartLine)
+            While sStartLine <= sEndLine
+                aLines(sStartLine) = vbTab + aLines(sStartLine)
                 sStartLine = sStartLine + 1
             End While
             ' Assigning Lines replaces the whole text.
             Box.Lines = aLines
             e.Handled = True
             ' The caret goes to the end of the selection's last line.
-            Box.SelectionStart = Box.GetFirstCharIndexFromLine(selLength) + aLines(selLength).Length
+            Box.SelectionStart = Box.GetFirstCharIndexFromLine(sEndLine) + aLines(sEndLine).Length
         End If
     End Sub
 
@@ -420,11 +416,11 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
 
     ''' <summary>
     ''' The menu text is the plugin name, which UseClug matches against the ipi array; with
-    ''' duplicate names the first match in ipi is used. The parameter ipi hides the ipi field.
+    ''' duplicate names the first match in ipi is used.
     ''' </summary>
-    Private Function Register(ByVal ipi As IPlugin) As Boolean Implements IPluginHost.Register
+    Private Function Register(ByVal plugin As IPlugin) As Boolean Implements IPluginHost.Register
         Dim tsm As New ToolStripMenuItem()
-        tsm.Text = ipi.Name
+        tsm.Text = plugin.Name
         AddHandler tsm.Click, AddressOf LoadClug
         ClugsMenu.DropDownItems.Add(tsm)
         ClugsMenu.Visible = True
@@ -444,9 +440,8 @@ Partial Public Class Main : Inherits Snow : Implements IPluginHost
     Private Sub UseClug()
         Dim t As ToolStripMenuItem = DirectCast(s, ToolStripMenuItem)
         For i As Integer = 0 To ipi.Length - 1
-            Dim a As String = t.Text
             ' Nothing entries in ipi are skipped.
-            If ipi(i) IsNot Nothing AndAlso ipi(i).Name = a Then
+            If ipi(i) IsNot Nothing AndAlso ipi(i).Name = t.Text Then
                 ipi(i).ctxt = Box.Text
                 ipi(i).path = cur
                 ipi(i).rich = Box.Rtf

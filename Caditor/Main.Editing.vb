@@ -175,8 +175,8 @@ Partial Public Class Main
 
     Private Sub UpdFSize(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            size = CSng(FontSize.Text)
-            If size <> Box.SelectionFont.Size Then Box.SelectionFont = New Font(Box.SelectionFont.FontFamily, size, Box.SelectionFont.Style)
+            fsize = CSng(FontSize.Text)
+            If fsize <> Box.SelectionFont.Size Then Box.SelectionFont = New Font(Box.SelectionFont.FontFamily, fsize, Box.SelectionFont.Style)
         Catch ex As Exception
             [Error](ex.Message, 7)
         End Try

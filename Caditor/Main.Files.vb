@@ -34,13 +34,13 @@ Partial Public Class Main
     Private Sub OpenFile(ByVal path As String)
         Try
             StatusLabel.Text = OpeningF
-            Dim isr As Boolean = IO.Path.GetExtension(path).ToLower() = ".rtf"
+            Dim isRtf As Boolean = IO.Path.GetExtension(path).ToLower() = ".rtf"
             ' Read before a tab is made, so a file that fails leaves no empty tab behind.
-            Dim content As String = If(isr, File.ReadAllText(path), File.ReadAllText(path, enc))
+            Dim content As String = If(isRtf, File.ReadAllText(path), File.ReadAllText(path, enc))
             If MainTabs.SelectedTab Is Nothing OrElse path <> cur Then NewFile(Nothing, Nothing)
             nt = True
-            If isr Then ViewRTF(Nothing, Nothing) Else ViewDev(Nothing, Nothing)
-            If isr Then Box.Rtf = content Else Box.Text = content
+            If isRtf Then ViewRTF(Nothing, Nothing) Else ViewDev(Nothing, Nothing)
+            If isRtf Then Box.Rtf = content Else Box.Text = content
             cur = path
             MarkSaved()
         Catch ex As Exception

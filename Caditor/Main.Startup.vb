@@ -47,7 +47,7 @@ Partial Class Main
   Dim enc As Encoding = Encoding.Default
 #Region "Font"
   Dim family As String = "Courier New"
-  Dim size As Single = 11
+  Dim fsize As Single = 11
 #End Region
 #End Region
 #Region "Form Init"
@@ -179,8 +179,7 @@ Partial Class Main
       ItemImport.Enabled = False : ItemExport.Enabled = False : DevExport.Enabled = False : DevImport.Enabled = False
     End If
     'Plugin code
-    Dim d As String = app
-    Dim fn() As String = System.IO.Directory.GetFiles(d, "*.dll")
+    Dim fn() As String = System.IO.Directory.GetFiles(app, "*.dll")
     ' One slot for every DLL in the startup folder, not only for plugins. A slot stays Nothing
     ' when the file has no plugin type or fails to load or cast, so anything reading ipi must skip
     ' Nothing entries. With no DLLs, this is a zero-length array.
@@ -192,15 +191,14 @@ Partial Class Main
       Dim name As String = fn(n).Substring(fn(n).LastIndexOfAny("\/".ToCharArray()) + 1, fn(n).IndexOf(".dll") - (fn(n).LastIndexOfAny("\/".ToCharArray()) + 1))
       Dim t As System.Type = Nothing
       Try
-        Dim a As System.Reflection.Assembly = Nothing
-        a = System.Reflection.Assembly.Load(name)
+        Dim a As System.Reflection.Assembly = System.Reflection.Assembly.Load(name)
         If Not (a Is Nothing) Then
           ' A plugin is recognised only by a public type named "<assembly name>.Clugs", for
           ' example "Foo.Clugs".
           t = a.GetType(String.Concat(name, ".Clugs"))
         End If
-      Catch s As Exception
-        [Error](s.Message, 13)
+      Catch ex As Exception
+        [Error](ex.Message, 13)
       End Try
       Try
         If Not (t Is Nothing) Then
@@ -208,10 +206,9 @@ Partial Class Main
           ' reported. The slot stays Nothing.
           ipi(n) = CType(Activator.CreateInstance(t), Clugs.IPlugin)
           ipi(n).Host = Me
-          Dim p As TabP = CType(MainTabs.SelectedTab, TabP)
         End If
-      Catch sd As Exception
-        [Error](sd.Message, 14)
+      Catch ex As Exception
+        [Error](ex.Message, 14)
       End Try
     Next
 #Region "Add Ini Items"
@@ -249,7 +246,7 @@ Partial Class Main
     Else
       sTab.orig = Box.Text
     End If
-    checkadd()
+    CheckAdd()
     If i.IniRead("startup", "tips") <> "no" Then ShowTips(Nothing, Nothing)
     StatusLabel.Text = DoneT
   End Sub
@@ -260,8 +257,7 @@ Partial Class Main
   ''' </summary>
   Private Sub SendReq()
     Try
-      Dim major As Integer = Reflection.Assembly.GetExecutingAssembly.GetName.Version.Major
-      Dim majorv As String = major.ToString
+      Dim majorv As String = Reflection.Assembly.GetExecutingAssembly.GetName.Version.Major.ToString
       Dim minorv As String = Reflection.Assembly.GetExecutingAssembly.GetName.Version.Minor.ToString
       Dim req As Net.HttpWebRequest = Net.HttpWebRequest.Create("http://www.usage-stats.example/cad/use.php?a=" & majorv & "&b=" & minorv)
       req.UserAgent = "Caditor"
@@ -450,9 +446,9 @@ Partial Class Main
       End If
 #End Region
       'Set line endings
-      If i.IniRead("line", "cr") <> "no" Then LineCR.Checked = True : lend = Chr(13) : cr = True _
+      If i.IniRead("line", "cr") <> "no" Then LineCR.Checked = True : lend = vbCr : cr = True _
       Else LineCR.Checked = False : lend = "" : cr = False
-      If i.IniRead("line", "lf") <> "no" Then LineLF.Checked = True : lend = lend & Chr(10) : lf = True _
+      If i.IniRead("line", "lf") <> "no" Then LineLF.Checked = True : lend = lend & vbLf : lf = True _
       Else LineLF.Checked = False : lf = False
       'Set Dena
       Dim dname As String = i.IniRead("global", "dena")
@@ -571,14 +567,14 @@ Partial Class Main
     Try
       If source IsNot Nothing Then
         Dim code As String = source
-        Dim str As FileStream
+        Dim fs As FileStream
         Dim sr As StreamReader
         If isFileName = True Then
-          str = New FileStream(source, FileMode.Open, FileAccess.Read, FileShare.Read)
-          sr = New StreamReader(str)
+          fs = New FileStream(source, FileMode.Open, FileAccess.Read, FileShare.Read)
+          sr = New StreamReader(fs)
           code = sr.ReadToEnd()
           sr.Close()
-          str.Close()
+          fs.Close()
         End If
         ' Counts LF characters only, so a lone CR does not count as a line break. A file gives the
         ' raw count and a string gives count + 1. For example, "a" & vbLf & "b" gives 1 as file
@@ -610,8 +606,8 @@ Partial Class Main
       Box.Seperators.Clear()
       Box.Seperators.Add(" "c)
       Box.Seperators.Add(";"c)
-      Box.Seperators.Add(Chr(13))
-      Box.Seperators.Add(Chr(10))
+      Box.Seperators.Add(ControlChars.Cr)
+      Box.Seperators.Add(ControlChars.Lf)
       Box.Seperators.Add(","c)
       Box.Seperators.Add(")"c)
       Box.Seperators.Add("("c)
@@ -627,7 +623,7 @@ Partial Class Main
       Box.Seperators.Add("+"c)
       Box.Seperators.Add("="c)
       Box.Seperators.Add("."c)
-      Box.Seperators.Add(Chr(9))
+      Box.Seperators.Add(ControlChars.Tab)
       Try
         'Grab DSYN info
         Dim xml As New XmlDocument()

@@ -14,6 +14,6 @@ Namespace Clugs
     End Interface
 
     Public Interface IPluginHost
-        Function Register(ByVal ipi As IPlugin) As Boolean
+        Function Register(ByVal plugin As IPlugin) As Boolean
     End Interface
 End Namespace
