@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Reaches Main's private handlers and fields, as its own wiring does, and answers the modal
-''' dialogs and message boxes that a job opens.
+''' dialogs and message boxes that a command opens.
 ''' </summary>
 Public Module TestHelpers
     Private Const All As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
@@ -23,8 +23,7 @@ Public Module TestHelpers
 
     ''' <summary>Presses a shortcut in the window's text box, as Mono hands the key to the window.</summary>
     Public Function Press(ByVal m As Caditor.Main, ByVal keys As Keys) As Boolean
-        Dim msg As Message = Message.Create(m.Box.Handle, &H100, IntPtr.Zero, IntPtr.Zero)
-        Return CallPrivate(m, "ProcessCmdKey", msg, keys)
+        Return CallPrivate(m, "ProcessCmdKey", Message.Create(m.Box.Handle, &H100, IntPtr.Zero, IntPtr.Zero), keys)
     End Function
 
     Public Function GetPrivate(ByVal target As Object, ByVal name As String) As Object
